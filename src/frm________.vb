@@ -569,7 +569,8 @@ Public Class frmАукционы
                             tlbtn_UnionAuk.Visible = False
                         End If
                     ElseIf dtGrid.Columns(e.ColumnIndex).Name = "btnDelete" Then
-                        m_УдалитьЗапись(e.RowIndex)
+                        ' The delete reloads the grid, which must wait until this click is over.
+                        BeginInvoke(Sub() m_УдалитьЗапись(e.RowIndex))
                     Else
                         MsgBox("Ошибки в введенных аукционах, не могу перейти к вводу и редактированию лотов",
                                MsgBoxStyle.Exclamation, "Ошибки")

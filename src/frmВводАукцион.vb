@@ -67,9 +67,12 @@ Public Class frmВводАукцион
             End Try
         End Using
 
-        parent_.m_ДаннВТаблицу()
-        parent_.m_Фильтры()
-        parent_.m_найтиИндекс(newNum, newDate.ToString, newLes)
+        ' The list is reloaded once the grid click that may have opened this dialog is over.
+        parent_.BeginInvoke(Sub()
+                                parent_.m_ДаннВТаблицу()
+                                parent_.m_Фильтры()
+                                parent_.m_найтиИндекс(newNum, newDate.ToString, newLes)
+                            End Sub)
 
         Close()
     End Sub

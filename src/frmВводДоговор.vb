@@ -118,9 +118,12 @@ Public Class frmВводДоговор
     End Sub
 
     Private Sub frmВводДоговор_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
-        parent_.m_ДаннВТаблицу()
-        parent_.m_Фильтры()
-        parent_.Show()
+        ' The list is reloaded once the grid click that may have opened this form is over.
+        parent_.BeginInvoke(Sub()
+                                parent_.m_ДаннВТаблицу()
+                                parent_.m_Фильтры()
+                                parent_.Show()
+                            End Sub)
     End Sub
 
 End Class

@@ -51,9 +51,9 @@ Namespace Global.System.Data.OleDb
             Inner = New SqliteCommand(sql, connection.Inner)
         End Sub
 
-        Public ReadOnly Property Parameters As SqliteParameterCollection
+        Public ReadOnly Property Parameters As OleDbParameterCollection
             Get
-                Return Inner.Parameters
+                Return New OleDbParameterCollection(Inner.Parameters)
             End Get
         End Property
 
@@ -64,6 +64,19 @@ Namespace Global.System.Data.OleDb
         Public Sub Dispose() Implements IDisposable.Dispose
             Inner.Dispose()
         End Sub
+    End Class
+
+    ''' <summary>The ? marks are bound by position, as OleDb does: the names mean nothing and may repeat.</summary>
+    Public Class OleDbParameterCollection
+        Private ReadOnly inner As SqliteParameterCollection
+
+        Friend Sub New(inner As SqliteParameterCollection)
+            Me.inner = inner
+        End Sub
+
+        Public Function AddWithValue(parameterName As String, value As Object) As SqliteParameter
+            Return inner.AddWithValue(Nothing, value)
+        End Function
     End Class
 
     Public Class OleDbDataAdapter
@@ -84,12 +97,25 @@ Namespace Global.System.Data.OleDb
         End Sub
 
         Public Function Fill(dataSet As DataSet, srcTable As String) As Integer
-            Return Inner.Fill(dataSet, srcTable)
+            Fill = Inner.Fill(dataSet, srcTable)
+            JetNames(dataSet.Tables(srcTable))
         End Function
 
         Public Function Fill(dataTable As DataTable) As Integer
-            Return Inner.Fill(dataTable)
+            Fill = Inner.Fill(dataTable)
+            JetNames(dataTable)
         End Function
+
+        ''' <summary>
+        ''' SQLite reads a parenthesised Jet join as a subquery and names its repeated columns
+        ''' "name:1"; Jet names a column as the query does.
+        ''' </summary>
+        Private Shared Sub JetNames(table As DataTable)
+            For Each col As DataColumn In table.Columns
+                Dim name As String = Regex.Replace(col.ColumnName, ":\d+$", "")
+                If Not table.Columns.Contains(name) Then col.ColumnName = name
+            Next
+        End Sub
 
         Public Function Update(dataTable As DataTable) As Integer
             Return Inner.Update(dataTable)
