@@ -1,0 +1,38 @@
+Public Class MergeTests
+    Inherits TestDb
+
+    <Fact>
+    Public Sub CheckedAuctionsBecomeOneSubjectAuction()
+        AddAuction("01", 10, "7", "1:01", "2:01")
+        AddAuction("02", 10, "7", "3:02")
+        AddAuction("03", 12, "8")
+        Dim list = OpenList("1")
+
+        ClickCell(list, nameColumnCheck, 0)
+        ClickCell(list, nameColumnCheck, 1)
+        AnswerNextMessage(DialogResult.OK)
+        ClickCell(list, nameColumnCheck, 2)
+        Assert.Single(Answered)
+        Assert.False(list.dtGrid.Rows(2).Cells(nameColumnCheck).Value)
+
+        list.tlbtn_UnionAuk.PerformClick()
+        Assert.Equal({"00|10.03.2020 0:00:00|7|1,2,3", "03|12.03.2020 0:00:00|8|"}, Rows("SELECT КодЛесничества, Аукцион_Дата, Аукцион_Номер, ПереченьЛотов FROM Аукционы ORDER BY 1"))
+        Assert.Equal({"00|1|01", "00|2|01", "00|3|02"}, Rows("SELECT КодЛесничестваАук, Лот_Номер, КодЛесничества FROM Лоты ORDER BY 2"))
+        Assert.True(list.dtGrid.Rows(0).Selected)
+        Assert.Equal("Cубъект", list.dtGrid.Rows(0).Cells("НаименованиеЛесничества").Value)
+    End Sub
+
+    <Fact>
+    Public Sub AnAuctionThatCannotMergeIsNamedAndKept()
+        AddAuction("01", 10, "7", "1:01")
+        AddAuction("02", 10, "7", "1:02")
+        Dim list = OpenList("1")
+        list.dtGrid.Rows(0).Cells(nameColumnCheck).Value = True
+        list.dtGrid.Rows(1).Cells(nameColumnCheck).Value = True
+
+        Dim errMsg = m_Functions.m_ОбъединениеАукционов(list.dtGrid)
+        Assert.StartsWith("Южное, аукцион № 7:", errMsg)
+        Assert.Equal({"00|1", "02|1"}, Rows("SELECT КодЛесничества, ПереченьЛотов FROM Аукционы ORDER BY 1"))
+        Assert.Equal({"00|01", "02|02"}, Rows("SELECT КодЛесничестваАук, КодЛесничества FROM Лоты ORDER BY 1"))
+    End Sub
+End Class
