@@ -45,22 +45,19 @@ Public Class frmВводАукцион
             Try
                 connBD.Open()
 
-                Dim cmd As OleDbCommand
                 If mode = "edit" Then
                     ' The lots follow the auction through the relation between the tables.
-                    cmd = New OleDbCommand("UPDATE Аукционы SET КодЛесничества=?, Аукцион_Дата=?, Аукцион_Номер=? " +
+                    Dim cmd = New OleDbCommand("UPDATE Аукционы SET КодЛесничества=?, Аукцион_Дата=?, Аукцион_Номер=? " +
                                            "WHERE Год=? AND Период=? AND КодСубъектаРФ=? AND КодЛесничества=? " +
                                            "AND Аукцион_Дата=? AND Аукцион_Номер=?;", connBD)
                     cmd.Parameters.AddWithValue("КодЛесничества", newLes)
                     cmd.Parameters.AddWithValue("Аукцион_Дата", newDate)
                     cmd.Parameters.AddWithValue("Аукцион_Номер", newNum)
                     m_Functions.m_КлючАукциона(cmd, Параметры.codeYear, aukPer, Параметры.codeSub, aukLes, CDate(aukDate), aukNum)
+                    cmd.ExecuteNonQuery()
                 Else
-                    cmd = New OleDbCommand("INSERT INTO Аукционы (Год, Период, КодСубъектаРФ, КодЛесничества, Аукцион_Дата, " +
-                                           "Аукцион_Номер, ПереченьЛотов) VALUES (?, ?, ?, ?, ?, ?, '');", connBD)
-                    m_Functions.m_КлючАукциона(cmd, Параметры.codeYear, Параметры.codePeriod, Параметры.codeSub, newLes, newDate, newNum)
+                    m_Functions.m_ДобавитьАукцион(connBD, Параметры.codeYear, Параметры.codePeriod, Параметры.codeSub, newLes, newDate, newNum, "")
                 End If
-                cmd.ExecuteNonQuery()
             Catch ex As Exception
                 MsgBox(ex.Message, vbOKOnly Or vbExclamation, "Ошибки")
                 Exit Sub

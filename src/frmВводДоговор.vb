@@ -64,9 +64,8 @@ Public Class frmВводДоговор
             Try
                 connBD.Open()
 
-                Dim cmd As OleDbCommand
                 If mode = "edit" Then
-                    cmd = New OleDbCommand("UPDATE Лоты SET Договор_Количество=?, Площадь_га=?, Объём=?, Объём_дровяной=?, " +
+                    Dim cmd = New OleDbCommand("UPDATE Лоты SET Договор_Количество=?, Площадь_га=?, Объём=?, Объём_дровяной=?, " +
                                            "Плата_договор=?, Плата_ставка=? WHERE Год=? AND Период=? AND КодСубъектаРФ=? " +
                                            "AND КодЛесничестваАук=? AND Аукцион_Дата=?;", connBD)
                     m_ЗначенияДоговоров(cmd)
@@ -78,13 +77,9 @@ Public Class frmВводДоговор
                     cmd.ExecuteNonQuery()
                 Else
                     ' A second entry for the district and period is refused by the key of Аукционы.
-                    cmd = New OleDbCommand("INSERT INTO Аукционы (Год, Период, КодСубъектаРФ, КодЛесничества, Аукцион_Дата, " +
-                                           "Аукцион_Номер, ПереченьЛотов) VALUES (?, ?, ?, ?, ?, ?, ?);", connBD)
-                    m_Functions.m_КлючАукциона(cmd, Параметры.codeYear, aukPer, Параметры.codeSub, dogLes, dogDate, dogNum)
-                    cmd.Parameters.AddWithValue("ПереченьЛотов", CStr(dogLot))
-                    cmd.ExecuteNonQuery()
+                    m_Functions.m_ДобавитьАукцион(connBD, Параметры.codeYear, aukPer, Параметры.codeSub, dogLes, dogDate, dogNum, CStr(dogLot))
 
-                    cmd = New OleDbCommand("INSERT INTO Лоты (Год, Период, КодСубъектаРФ, КодЛесничестваАук, Аукцион_Дата, " +
+                    Dim cmd = New OleDbCommand("INSERT INTO Лоты (Год, Период, КодСубъектаРФ, КодЛесничестваАук, Аукцион_Дата, " +
                                            "Аукцион_Номер, Лот_Номер, КодЛесничества, Договор_Количество, Площадь_га, Объём, " +
                                            "Объём_дровяной, Плата_договор, Плата_ставка) " +
                                            "VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?);", connBD)

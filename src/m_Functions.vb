@@ -60,6 +60,16 @@ Module m_Functions
         cmd.Parameters.AddWithValue("Аукцион_Номер", aukNum)
     End Sub
 
+    Public Sub m_ДобавитьАукцион(connBD As OleDbConnection, aukYear As String, aukPer As String, aukSub As String,
+                                aukLes As String, aukDate As Date, aukNum As String, lotList As String)
+        'Новый аукцион с перечнем лотов lotList
+        Dim cmd = New OleDbCommand("INSERT INTO Аукционы (Год, Период, КодСубъектаРФ, КодЛесничества, Аукцион_Дата, " +
+                                   "Аукцион_Номер, ПереченьЛотов) VALUES (?, ?, ?, ?, ?, ?, ?);", connBD)
+        m_КлючАукциона(cmd, aukYear, aukPer, aukSub, aukLes, aukDate, aukNum)
+        cmd.Parameters.AddWithValue("ПереченьЛотов", lotList)
+        cmd.ExecuteNonQuery()
+    End Sub
+
     Public Sub m_ОбновитьПереченьЛотов(aukYear As String, aukPer As String, aukSub As String,
                                      aukLes As String, aukDate As Date, aukNum As String)
         'Перечень лотов аукциона - номера его лотов через ","
@@ -108,15 +118,10 @@ Module m_Functions
         Using connBD = New OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
             connBD.Open()
 
-            Dim cmd As OleDbCommand
-
             'аукцион субъекта, если среди отмеченных его нет
             If Not aukList.Any(Function(r_) r_.Cells("КодЛесничества").Value.ToString = "00") Then
                 Try
-                    cmd = New OleDbCommand("INSERT INTO Аукционы (Год, Период, КодСубъектаРФ, КодЛесничества, Аукцион_Дата, " +
-                                           "Аукцион_Номер, ПереченьЛотов) VALUES (?, ?, ?, ?, ?, ?, '');", connBD)
-                    m_КлючАукциона(cmd, aukYear, aukPer, aukSub, "00", aukDate, aukNum)
-                    cmd.ExecuteNonQuery()
+                    m_ДобавитьАукцион(connBD, aukYear, aukPer, aukSub, "00", aukDate, aukNum, "")
                 Catch ex As Exception
                     Return "Аукцион субъекта № " & aukNum & ": " & ex.Message
                 End Try
@@ -128,17 +133,15 @@ Module m_Functions
 
                 Try
                     'лоты переходят к аукциону субъекта, затем аукцион лесничества удаляется
-                    cmd = New OleDbCommand("UPDATE Лоты SET КодЛесничестваАук='00' WHERE Год=? AND Период=? AND КодСубъектаРФ=? " +
-                                           "AND КодЛесничестваАук=? AND Аукцион_Дата=? AND Аукцион_Номер=?;", connBD)
-                    m_КлючАукциона(cmd, r_.Cells("Год").Value.ToString, r_.Cells("Период").Value.ToString,
-                                   r_.Cells("КодСубъектаРФ").Value.ToString, aukLes, r_.Cells("Аукцион_Дата").Value, aukNum)
-                    cmd.ExecuteNonQuery()
-
-                    cmd = New OleDbCommand("DELETE FROM Аукционы WHERE Год=? AND Период=? AND КодСубъектаРФ=? " +
-                                           "AND КодЛесничества=? AND Аукцион_Дата=? AND Аукцион_Номер=?;", connBD)
-                    m_КлючАукциона(cmd, r_.Cells("Год").Value.ToString, r_.Cells("Период").Value.ToString,
-                                   r_.Cells("КодСубъектаРФ").Value.ToString, aukLes, r_.Cells("Аукцион_Дата").Value, aukNum)
-                    cmd.ExecuteNonQuery()
+                    For Each strQuery In {"UPDATE Лоты SET КодЛесничестваАук='00' WHERE Год=? AND Период=? AND КодСубъектаРФ=? " +
+                                     "AND КодЛесничестваАук=? AND Аукцион_Дата=? AND Аукцион_Номер=?;",
+                                     "DELETE FROM Аукционы WHERE Год=? AND Период=? AND КодСубъектаРФ=? " +
+                                     "AND КодЛесничества=? AND Аукцион_Дата=? AND Аукцион_Номер=?;"}
+                        Dim cmd = New OleDbCommand(strQuery, connBD)
+                        m_КлючАукциона(cmd, r_.Cells("Год").Value.ToString, r_.Cells("Период").Value.ToString,
+                                       r_.Cells("КодСубъектаРФ").Value.ToString, aukLes, r_.Cells("Аукцион_Дата").Value, aukNum)
+                        cmd.ExecuteNonQuery()
+                    Next
                 Catch ex As Exception
                     errMsg &= r_.Cells("НаименованиеЛесничества").Value.ToString & ", аукцион № " & aukNum & ": " & ex.Message & vbNewLine
                 End Try
