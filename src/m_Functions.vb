@@ -118,8 +118,11 @@ Module m_Functions
         Using connBD = New OleDbConnection(String.Format(Параметры.strConnBD, Параметры.strBD))
             connBD.Open()
 
-            'аукцион субъекта, если среди отмеченных его нет
-            If Not aukList.Any(Function(r_) r_.Cells("КодЛесничества").Value.ToString = "00") Then
+            'аукцион субъекта, если его ещё нет в базе
+            Dim cmdSub = New OleDbCommand("SELECT COUNT(*) FROM Аукционы WHERE Год=? AND Период=? AND КодСубъектаРФ=? " +
+                                          "AND КодЛесничества=? AND Аукцион_Дата=? AND Аукцион_Номер=?;", connBD)
+            m_КлючАукциона(cmdSub, aukYear, aukPer, aukSub, "00", aukDate, aukNum)
+            If cmdSub.ExecuteScalar() = 0 Then
                 Try
                     m_ДобавитьАукцион(connBD, aukYear, aukPer, aukSub, "00", aukDate, aukNum, "")
                 Catch ex As Exception

@@ -61,6 +61,10 @@ Namespace Global.System.Data.OleDb
             Return Inner.ExecuteNonQuery()
         End Function
 
+        Public Function ExecuteScalar() As Object
+            Return Inner.ExecuteScalar()
+        End Function
+
         Public Sub Dispose() Implements IDisposable.Dispose
             Inner.Dispose()
         End Sub

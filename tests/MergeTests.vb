@@ -23,6 +23,21 @@ Public Class MergeTests
     End Sub
 
     <Fact>
+    Public Sub AnUncheckedSubjectAuctionTakesTheCheckedOnesLots()
+        AddAuction("00", 20, "5")
+        AddAuction("01", 20, "5", "1:01", "2:01")
+        AddAuction("02", 20, "5", "3:02")
+        Dim list = OpenList("1")
+
+        list.dtGrid.Rows(1).Cells(nameColumnCheck).Value = True
+        list.dtGrid.Rows(2).Cells(nameColumnCheck).Value = True
+
+        Assert.Equal("", m_Functions.m_ОбъединениеАукционов(list.dtGrid))
+        Assert.Equal({"00|20.03.2020 0:00:00|5|1,2,3"}, Rows("SELECT КодЛесничества, Аукцион_Дата, Аукцион_Номер, ПереченьЛотов FROM Аукционы"))
+        Assert.Equal({"00|1", "00|2", "00|3"}, Rows("SELECT КодЛесничестваАук, Лот_Номер FROM Лоты ORDER BY 2"))
+    End Sub
+
+    <Fact>
     Public Sub AnAuctionThatCannotMergeIsNamedAndKept()
         AddAuction("01", 10, "7", "1:01")
         AddAuction("02", 10, "7", "1:02")
