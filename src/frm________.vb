@@ -379,6 +379,7 @@ Public Class frmАукционы
                 ' The grid is reloaded even if the delete raised an error, so it shows what the
                 ' database now holds.
                 m_ДаннВТаблицу()
+                m_Фильтры()
 
                 num_RowsAll = dtGrid.Rows.GetRowCount(DataGridViewElementStates.Visible)
 
@@ -802,6 +803,7 @@ Public Class frmАукционы
             End If
 
             m_ДаннВТаблицу()
+            m_Фильтры()
 
             If tmpDate <> "" Then
                 ' aukDate must equal the grid cell's date text including the time part, hence the

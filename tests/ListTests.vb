@@ -67,15 +67,18 @@ Public Class ListTests
     <Fact>
     Public Sub DeleteAsksFirstAndTakesTheLotsAlong()
         AddAuction("01", 10, "7", "1:01", "2:01")
+        AddAuction("02", 11, "8")
         Dim list = OpenList("1")
+        Dim cmb = list.cmb_Лесничество.ComboBox
+        cmb.SelectedIndex = Enumerable.Range(0, cmb.Items.Count).First(Function(i) cmb.Items(i)(1).ToString = "01")
 
         AnswerNextMessage(DialogResult.No)
         ClickCell(list, "btnDelete", 0)
-        Assert.Single(Rows("SELECT * FROM Аукционы"))
+        Assert.Equal(2, Rows("SELECT * FROM Аукционы").Count)
 
         AnswerNextMessage(DialogResult.Yes)
         ClickCell(list, "btnDelete", 0)
-        Assert.Empty(Rows("SELECT * FROM Аукционы"))
+        Assert.Equal({"02"}, Rows("SELECT КодЛесничества FROM Аукционы"))
         Assert.Empty(Rows("SELECT * FROM Лоты"))
         Assert.Equal(0, list.dtGrid.Rows.Count)
     End Sub
