@@ -53,6 +53,7 @@ Public MustInherit Class TestDb
 
     ''' <summary>Answers the next message box with the given button; its caption is kept in Answered.</summary>
     Protected Answered As New List(Of String)
+    Private ReadOnly answerTimers As New List(Of Timer)
     Protected Sub AnswerNextMessage(answer As DialogResult)
         Dim tm As New Timer With {.Interval = 50}
         AddHandler tm.Tick, Sub()
@@ -65,6 +66,7 @@ Public MustInherit Class TestDb
                                     End If
                                 Next
                             End Sub
+        answerTimers.Add(tm)
         tm.Start()
     End Sub
 
@@ -89,6 +91,7 @@ Public MustInherit Class TestDb
     End Sub
 
     Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        answerTimers.ForEach(Sub(tm) tm.Dispose())
         For Each f In Application.OpenForms.Cast(Of Form).ToList()
             f.Dispose()
         Next
