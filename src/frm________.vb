@@ -422,7 +422,7 @@ Public Class frmАукционы
             dtGrid.Rows(e.RowIndex).ErrorText = e.Exception.Message
 
             If e.Context = (DataGridViewDataErrorContexts.Parsing Or DataGridViewDataErrorContexts.Commit) Or
-               DataGridViewDataErrorContexts.Commit Or
+               e.Context = DataGridViewDataErrorContexts.Commit Or
                e.Context = DataGridViewDataErrorContexts.CurrentCellChange Then
                 MsgBox(
                     "Введенное значение не соответствует типу поля!" & vbNewLine & vbNewLine & "Введите правильное значение.",
@@ -763,7 +763,7 @@ Public Class frmАукционы
                            Let chs = r_.Cells(nameColumnCheck).Value
                            Where chs IsNot Nothing AndAlso chs <> False And
                                  r_.Cells("ПереченьЛотов").Value.ToString <> ""
-                           Select r_.Cells("ПереченьЛотов").Value.ToString.Split(",")).ToList
+                           Select Replace(r_.Cells("ПереченьЛотов").Value.ToString, " ", "").Split(",")).ToList
 
         For idxAuk As Integer = 0 To lotsListAuk.Count - 1
             For Each lot_Nmb In lotsListAuk(idxAuk)

@@ -24,7 +24,16 @@ Public Class ListTests
         Dim names = Function(list As frmАукционы) list.dtGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("НаименованиеЛесничества").Value))
         Assert.Equal({"Северное", "Cубъект"}, names(OpenList("1")))
         Параметры.codePeriod = "2"
-        Assert.Equal({"Северное", "Cубъект", "Южное"}, names(OpenList("1")))
+        Dim bothPeriods = OpenList("1")
+        Assert.Equal({"Северное", "Cубъект", "Южное"}, names(bothPeriods))
+
+        ' A value that cannot be shown is no input error: no message, and the value stays.
+        AnswerNextMessage(DialogResult.OK)
+        GetType(DataGridView).GetMethod("OnDataError", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(bothPeriods.dtGrid, {False, New DataGridViewDataErrorEventArgs(New FormatException(), bothPeriods.dtGrid.Columns("Аукцион_Номер").Index, 0,
+                                                                           DataGridViewDataErrorContexts.Formatting Or DataGridViewDataErrorContexts.Display)})
+        Assert.Empty(Answered)
+        Assert.Equal("7", bothPeriods.dtGrid.Rows(0).Cells("Аукцион_Номер").Value)
     End Sub
 
     <Fact>

@@ -29,13 +29,17 @@ Public Class MergeTests
     Public Sub AnAuctionThatCannotMergeIsNamedAndKept()
         AddAuction("01", 10, "7", "1:01")
         AddAuction("02", 10, "7", "1:02")
+        Exec("UPDATE Аукционы SET ПереченьЛотов=КодЛесничества || ', 1';")
         Dim list = OpenList("1")
-        list.dtGrid.Rows(0).Cells(nameColumnCheck).Value = True
-        list.dtGrid.Rows(1).Cells(nameColumnCheck).Value = True
+        ClickCell(list, nameColumnCheck, 0)
+        ClickCell(list, nameColumnCheck, 1)
+        AnswerNextMessage(DialogResult.OK)
+        list.tlbtn_UnionAuk.PerformClick()
+        Assert.Equal({"Объединение невозможно"}, Answered)
 
         Dim errMsg = m_Functions.m_ОбъединениеАукционов(list.dtGrid)
         Assert.StartsWith("Южное, аукцион № 7:", errMsg)
-        Assert.Equal({"00|1", "02|1"}, Rows("SELECT КодЛесничества, ПереченьЛотов FROM Аукционы ORDER BY 1"))
+        Assert.Equal({"00|1", "02|02, 1"}, Rows("SELECT КодЛесничества, ПереченьЛотов FROM Аукционы ORDER BY 1"))
         Assert.Equal({"00|01", "02|02"}, Rows("SELECT КодЛесничестваАук, КодЛесничества FROM Лоты ORDER BY 1"))
     End Sub
 End Class
