@@ -199,6 +199,7 @@ Public Class frmАукционы
                     End With
 
                 Catch ex As Exception
+                    MsgBox("Ошибки в данных: " & ex.Message, vbOKOnly Or vbExclamation, "Ошибки в данных")
                     Return False
                 End Try
             End Using
@@ -434,11 +435,11 @@ Public Class frmАукционы
                 If ds.Tables("Аукционы").Columns(e.ColumnIndex).DataType.ToString = "System.DateTime" Then
                     dtGrid.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = DBNull.Value
                 ElseIf ds.Tables("Аукционы").Columns(e.ColumnIndex).DataType.ToString = "System.Int32" Then
-                    ds.Tables("Аукционы").Rows(e.RowIndex).Item(e.ColumnIndex) = 0
+                    bsGrid(e.RowIndex).Row.Item(e.ColumnIndex) = 0
                 ElseIf ds.Tables("Аукционы").Columns(e.ColumnIndex).DataType.ToString = "System.Decimal" Then
-                    ds.Tables("Аукционы").Rows(e.RowIndex).Item(e.ColumnIndex) = 0.0
+                    bsGrid(e.RowIndex).Row.Item(e.ColumnIndex) = 0.0
                 ElseIf ds.Tables("Аукционы").Columns(e.ColumnIndex).DataType.ToString = "System.String" Then
-                    ds.Tables("Аукционы").Rows(e.RowIndex).Item(e.ColumnIndex) = ""
+                    bsGrid(e.RowIndex).Row.Item(e.ColumnIndex) = ""
                 End If
             End If
         End If
@@ -472,8 +473,8 @@ Public Class frmАукционы
     Private Sub dtGrid_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) _
         Handles dtGrid.CellContentClick
         Try
-            ' Only clicks on the button and check columns are handled. Any exception, including a
-            ' header click with RowIndex -1, is caught and ignored below.
+            ' Only clicks on the button and check columns are handled. The exception of a header
+            ' click, with RowIndex or ColumnIndex -1, is caught and ignored below; any other is shown.
             If Not dtGrid.Rows(e.RowIndex).IsNewRow And
                    {"btnAdd", "btnEdit", "btnDelete", nameColumnCheck}.Contains(dtGrid.Columns(e.ColumnIndex).Name) Then 'только если этоне нижняя новая строка и нажатие на кнопку
 
@@ -579,6 +580,7 @@ Public Class frmАукционы
                 End If
             End If
         Catch ex As Exception
+            If e.RowIndex >= 0 And e.ColumnIndex >= 0 Then MsgBox(ex.Message, vbOKOnly Or vbExclamation, "Ошибки")
         End Try
     End Sub
 
