@@ -771,7 +771,7 @@ Public Class frmАукционы
             For Each lot_Nmb In lotsListAuk(idxAuk)
                 For indxAk As Integer = 0 To lotsListAuk.Count - 1
                     If idxAuk <> indxAk Then
-                        If lotsListAuk(indxAk).Contains(Replace(lot_Nmb, " ", "")) Then
+                        If lotsListAuk(indxAk).Contains(lot_Nmb) Then
                             MsgBox("В объединяемых аукционах есть лоты с одинаковыми номерами",
                                    MsgBoxStyle.Information, "Объединение невозможно")
                             Exit Sub
