@@ -39,7 +39,7 @@ Public Class frmАукционы
 
     Private strQueryMain As String = ""
 
-    Private Sub frmContracts_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmАукционы_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         frmГлавная.Visible = False
         Cursor = Cursors.WaitCursor
         Try
@@ -83,7 +83,7 @@ Public Class frmАукционы
         Me.Close()
     End Sub
 
-    Private Sub frmContracts_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+    Private Sub frmАукционы_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         ' The shared Аукционы table is removed on close, so the next opening of this form, in
         ' either mode, fills it afresh.
         GlobalVariables.frmAuk_ = Nothing
@@ -292,7 +292,7 @@ Public Class frmАукционы
         Cursor.Current = Cursors.WaitCursor
     End Sub
 
-    Private Sub frmContracts_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub frmАукционы_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         Cursor = Cursors.WaitCursor
 
         Try
@@ -401,7 +401,7 @@ Public Class frmАукционы
         End Try
     End Sub
 
-    Private Sub dtGrid_UserDeletedRow(ByVal sender As Object, ByVal e As DataGridViewRowCancelEventArgs) _
+    Private Sub dtGrid_UserDeletingRow(ByVal sender As Object, ByVal e As DataGridViewRowCancelEventArgs) _
         Handles dtGrid.UserDeletingRow
         ' Asks for confirmation before the grid removes a row. The wording switches between
         ' auction and contract by mode.
