@@ -594,12 +594,12 @@ Public Class frmАукционы
             ' A row matches on subject, district, year, date text and number. If nothing matches,
             ' indx stays 0 and the first row is selected. False is returned only when an exception
             ' occurs, for example on an empty grid.
-            Dim lst = dtGrid.Rows.Cast(Of Object) _
-                .Where(Function(r) CType(r, DataGridViewRow).Cells("КодСубъектаРФ").Value.ToString = Параметры.codeSub And
-                                   CType(r, DataGridViewRow).Cells("КодЛесничества").Value = aukLes And
-                                   CType(r, DataGridViewRow).Cells("Год").Value.ToString = Параметры.codeYear And
-                                   CType(r, DataGridViewRow).Cells("Аукцион_Дата").Value.ToString = aukDate And
-                                   CType(r, DataGridViewRow).Cells("Аукцион_Номер").Value.ToString = aukNum) _
+            Dim lst = dtGrid.Rows.Cast(Of DataGridViewRow) _
+                .Where(Function(r) r.Cells("КодСубъектаРФ").Value.ToString = Параметры.codeSub And
+                                   r.Cells("КодЛесничества").Value = aukLes And
+                                   r.Cells("Год").Value.ToString = Параметры.codeYear And
+                                   r.Cells("Аукцион_Дата").Value.ToString = aukDate And
+                                   r.Cells("Аукцион_Номер").Value.ToString = aukNum) _
                 .Select(Function(r) r.Index)
 
             If lst.Count > 0 Then
