@@ -5,10 +5,7 @@ Imports System.Data.OleDb
 ''' delete buttons, and merging of subject-level auctions that share number and date.
 ''' </summary>
 Public Class frmАукционы
-    ''' <summary>
-    ''' The Integer value of modeForm is held as text here and converted back when read.
-    ''' </summary>
-    Dim modeForm_ As String
+    Dim modeForm_ As Integer
     Public Property modeForm As Integer
         Get
             Return modeForm_
