@@ -678,7 +678,6 @@ Public Class frmАукционы
                     Else
                         Dim frm_ As New frmВводДоговор()
                         frm_.mode = "edit"
-                        frm_.aukLes = dtGrid.Rows(e.RowIndex).Cells("КодЛесничества").Value.ToString
                         frm_.aukLes = dtGrid.Rows(e.RowIndex).Cells("КодЛесничества").Value
                         frm_.dogCount = dtGrid.Rows(e.RowIndex).Cells("Договор_Количество").Value
                         frm_.dogSqrl = dtGrid.Rows(e.RowIndex).Cells("Площадь_га").Value
