@@ -709,8 +709,6 @@ Public Class frmАукционы
     End Sub
 
     Private Sub ToolStripButton_Dog_Click(sender As Object, e As EventArgs) Handles ToolStripButton_Dog.Click
-        Dim cntDogs As Integer = ds.Tables("Аукционы").Select("Период='" & Параметры.codePeriod & "'").Count
-
         Dim frm_ As New frmВводДоговор()
         frm_.mode = "new"
         frm_.parent_ = Me
