@@ -149,12 +149,12 @@ Public Class frmАукционы
             ' query columns plus 3 buttons, giving 11 entries; mode 2 has 15 plus 2, giving 17. A
             ' query column added without a header entry makes the index run past the list, and the
             ' function returns False.
-            Dim listExcisionColumns1 As New List(Of String) From {"Год", "Период", "КодСубъектаРФ",
+            Dim listColumnHeaders1 As New List(Of String) From {"Год", "Период", "КодСубъектаРФ",
                                         "КодЛесничестваАук", "Организатор аукциона",
                                                 "Дата аукциона", "Номер аукциона", "Перечень лотов",
                                                 "", "", ""}
 
-            Dim listExcisionColumns2 As New List(Of String) From {"Год", "Период", "КодСубъектаРФ",
+            Dim listColumnHeaders2 As New List(Of String) From {"Год", "Период", "КодСубъектаРФ",
                                     "КодЛесничества", "Лесничество",
                                                 "Аукцион_Дата", "Аукцион_Номер", "Лот_Номер", "КодЛесничества",
                                                 "Количество договоров (шт)", "Площадь (га)",
@@ -165,7 +165,7 @@ Public Class frmАукционы
 
             Dim listSysExcisionColumns As List(Of String) = IIf(modeCont = "1", listSysColumnsVis1, listSysColumnsVis2)
 
-            Dim listExcisionColumns As List(Of String) = IIf(modeCont = "1", listExcisionColumns1, listExcisionColumns2)
+            Dim listColumnHeaders As List(Of String) = IIf(modeCont = "1", listColumnHeaders1, listColumnHeaders2)
 
             pathBD = String.Format(Параметры.strConnBD, Параметры.strBD)
 
@@ -250,7 +250,7 @@ Public Class frmАукционы
                         dtGrid.Columns(idx).Width = 150
                     End If
                 End If
-                dtGrid.Columns(idx).HeaderText = listExcisionColumns(idx)
+                dtGrid.Columns(idx).HeaderText = listColumnHeaders(idx)
             Next
 
             'добавляем колонку отметки аукционов для объединения, если это подсистема Аукционы и уровень Субъект
